@@ -17,25 +17,29 @@ Public Class StartAndExitTests
         start.EnvironmentVariables("HOME") = home
         ' Form1 windows shown by other tests stay listed, so the program's window is the new one.
         Dim others = Windows()
-        Using program = Process.Start(start)
-            Dim deadline = DateTime.Now.AddSeconds(30)
-            Dim window As String = Nothing
-            While window Is Nothing AndAlso DateTime.Now < deadline
-                Thread.Sleep(200)
-                window = Windows().Except(others).FirstOrDefault()
-            End While
-            Assert.NotNull(window)
-            ' The window is scaled to its font, so the designer's points are scaled with its size.
-            Dim size = Xdotool("getwindowgeometry --shell " & window).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-            Dim scaleX = CInt(size.Single(Function(l) l.StartsWith("WIDTH=")).Substring(6)) / 479
-            Dim scaleY = CInt(size.Single(Function(l) l.StartsWith("HEIGHT=")).Substring(7)) / 313
-            Xdotool(String.Format("mousemove --window {0} {1} {2} click 1", window, CInt(32 * scaleX), CInt(20 * scaleY)))
-            Xdotool(String.Format("mousemove --window {0} {1} {2} click 1", window, CInt(403 * scaleX), CInt(289 * scaleY)))
-            Assert.True(program.WaitForExit(30000))
-            Assert.Equal(0, program.ExitCode)
-        End Using
-        Dim saved = XDocument.Load(Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).Single())
-        Assert.Equal("True", saved.Descendants("setting").Single(Function(s) s.@name = "gtaiv").Value)
+        Try
+            Using program = Process.Start(start)
+                Dim deadline = DateTime.Now.AddSeconds(30)
+                Dim window As String = Nothing
+                While window Is Nothing AndAlso DateTime.Now < deadline
+                    Thread.Sleep(200)
+                    window = Windows().Except(others).FirstOrDefault()
+                End While
+                Assert.NotNull(window)
+                ' The window is scaled to its font, so the designer's points are scaled with its size.
+                Dim size = Xdotool("getwindowgeometry --shell " & window).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                Dim scaleX = CInt(size.Single(Function(l) l.StartsWith("WIDTH=")).Substring(6)) / 479
+                Dim scaleY = CInt(size.Single(Function(l) l.StartsWith("HEIGHT=")).Substring(7)) / 313
+                Xdotool(String.Format("mousemove --window {0} {1} {2} click 1", window, CInt(32 * scaleX), CInt(20 * scaleY)))
+                Xdotool(String.Format("mousemove --window {0} {1} {2} click 1", window, CInt(403 * scaleX), CInt(289 * scaleY)))
+                Assert.True(program.WaitForExit(30000))
+                Assert.Equal(0, program.ExitCode)
+            End Using
+            Dim saved = XDocument.Load(Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).Single())
+            Assert.Equal("True", saved.Descendants("setting").Single(Function(s) s.@name = "gtaiv").Value)
+        Finally
+            Directory.Delete(home, True)
+        End Try
     End Sub
 
     Private Shared Function Windows() As String()
