@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Threading
 Imports System.Xml.Linq
 Imports GTA_IV_launcher_v2
+Imports GTA_IV_launcher_v2.My
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -66,12 +67,6 @@ Public Class Form1Tests
         "/Program Files (x86)/PlayClaw4/PlayClaw4.exe",
         "/Program Files (x86)/Steam/steam.exe"}
     Private Const LaunchLog = "/tmp/launched-stand-ins.log"
-
-    Private Shared ReadOnly Property Settings As GTA_IV_launcher_v2.My.MySettings
-        Get
-            Return GTA_IV_launcher_v2.My.MySettings.Default
-        End Get
-    End Property
 
     Public Sub New()
         SetAll(False)
